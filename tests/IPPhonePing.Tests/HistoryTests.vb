@@ -1,0 +1,61 @@
+Imports System.IO
+
+''' <summary>
+''' Start, Previous searches and Exit: the history of the last three ranges.
+''' </summary>
+Public Class HistoryTests
+
+    Private ReadOnly asHistory As String() = {"127.0.1.1", "127.0.1.9", "127.0.2.1", "127.0.2.9", "127.0.3.1", "127.0.3.9"}
+
+    <Fact>
+    Public Sub Start_ShowsTheLastThreeRangesOfTheHistoryFile()
+        RunOnUiThread(Sub()
+                          WriteHistory(asHistory)
+                          MainWindow().Show()
+
+                          Assert.Equal("127.0.1.1  -->  127.0.1.9", MainWindow().lbl1.Text)
+                          Assert.Equal("127.0.2.1  -->  127.0.2.9", MainWindow().lbl2.Text)
+                          Assert.Equal("127.0.3.1  -->  127.0.3.9", MainWindow().lbl3.Text)
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitButton_WritesTheRangesThatTheNextStartShowsAndRad2Fills()
+        RunOnUiThread(Sub()
+                          WriteHistory(asHistory)
+                          Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
+                          objForm.Show()
+                          SetRange(objForm, "127.0.0.1", "127.0.0.1")
+                          WhenDialogOpens(Sub(f) f.Close())
+                          objForm.btnGetXML.PerformClick()
+                          objForm.btnExit.PerformClick()
+
+                          Assert.True(objForm.IsDisposed)
+                          Assert.Equal({"127.0.0.1", "127.0.0.1", "127.0.1.1", "127.0.1.9", "127.0.2.1", "127.0.2.9"}, File.ReadAllLines(HistoryFile))
+
+                          objForm = MainWindow()
+                          objForm.Show()
+                          Assert.Equal("127.0.0.1  -->  127.0.0.1", objForm.lbl1.Text)
+                          objForm.rad2.Checked = True
+                          Assert.Equal({"127", "0", "1", "1", "127", "0", "1", "9"},
+                                       {objForm.txt1st.Text, objForm.txt2nd.Text, objForm.txt3rd.Text, objForm.txt4th.Text,
+                                        objForm.txt5th.Text, objForm.txt6th.Text, objForm.txt7th.Text, objForm.txt8th.Text})
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FileExit_ClosesWithoutWritingTheHistory()
+        RunOnUiThread(Sub()
+                          WriteHistory(asHistory)
+                          Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
+                          objForm.Show()
+                          SetRange(objForm, "127.0.0.1", "127.0.0.1")
+                          WhenDialogOpens(Sub(f) f.Close())
+                          objForm.btnGetXML.PerformClick()
+                          objForm.ExitToolStripMenuItem.PerformClick()
+
+                          Assert.True(objForm.IsDisposed)
+                          Assert.Equal(asHistory, File.ReadAllLines(HistoryFile))
+                      End Sub)
+    End Sub
+End Class
