@@ -20,6 +20,16 @@ Public Class HistoryTests
     End Sub
 
     <Fact>
+    Public Sub Start_WithoutHistoryCreatesTheFileAndShowsEmptyRanges()
+        RunOnUiThread(Sub()
+                          MainWindow().Show()
+
+                          Assert.Equal("  -->  ", MainWindow().lbl1.Text)
+                          Assert.Equal("", File.ReadAllText(HistoryFile))
+                      End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExitButton_WritesTheRangesThatTheNextStartShowsAndRad2Fills()
         RunOnUiThread(Sub()
                           WriteHistory(asHistory)

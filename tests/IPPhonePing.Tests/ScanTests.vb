@@ -32,6 +32,29 @@ Public Class ScanTests
     End Sub
 
     <Fact>
+    Public Sub Scan_WalksOverTheEndOfTheFourthOctet()
+        RunOnUiThread(Sub()
+                          Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
+                          objForm.Show()
+                          SetRange(objForm, "127.0.0.254", "127.0.1.1")
+                          WhenDialogOpens(Sub(f) f.Close())
+                          objForm.btnGetXML.PerformClick()
+
+                          Assert.Equal({"127.0.0.254", "127.0.0.255", "127.0.1.0", "127.0.1.1"}, objForm.asReturn.Cast(Of String).OrderBy(Function(s) s))
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PageParsing_ReadsEachRecordAndStopsAtOneWithoutATag()
+        Dim sRecord As String = "<deviceinformation><macaddress>m{0}</macaddress><hostname>h</hostname><phonedn>d{0}</phonedn><apploadid>a</apploadid>" &
+                                "<bootloadid>b</bootloadid><serialnumber>s{0}</serialnumber><modelnumber>n</modelnumber></deviceinformation>"
+        Dim alRecords As ArrayList = IPPhonePing.mAssignment.g_sStripXML(String.Format(sRecord, 1) & String.Format(sRecord, 2) & "<deviceinformation><macaddress>m3</macaddress></deviceinformation>",
+                                                                         "<deviceinformation>", "</deviceinformation>")
+
+        Assert.Equal({"d1/s1", "d2/s2"}, alRecords.Cast(Of IPPhonePing.mAssignment.structXMLFile).Select(Function(r) r.sPhoneDN & "/" & r.sSerialNumber))
+    End Sub
+
+    <Fact>
     Public Sub InvalidRange_TurnsTheBoxRedAndPingsNothing()
         RunOnUiThread(Sub()
                           Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
