@@ -32,12 +32,7 @@ Public Class HistoryTests
     <Fact>
     Public Sub ExitButton_WritesTheRangesThatTheNextStartShowsAndRad2Fills()
         RunOnUiThread(Sub()
-                          WriteHistory(asHistory)
-                          Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
-                          objForm.Show()
-                          SetRange(objForm, "127.0.0.1", "127.0.0.1")
-                          WhenDialogOpens(Sub(f) f.Close())
-                          objForm.btnGetXML.PerformClick()
+                          Dim objForm As IPPhonePing.frmIPPhonePing = StartAndScanARange()
                           objForm.btnExit.PerformClick()
 
                           Assert.True(objForm.IsDisposed)
@@ -56,16 +51,25 @@ Public Class HistoryTests
     <Fact>
     Public Sub FileExit_ClosesWithoutWritingTheHistory()
         RunOnUiThread(Sub()
-                          WriteHistory(asHistory)
-                          Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
-                          objForm.Show()
-                          SetRange(objForm, "127.0.0.1", "127.0.0.1")
-                          WhenDialogOpens(Sub(f) f.Close())
-                          objForm.btnGetXML.PerformClick()
+                          Dim objForm As IPPhonePing.frmIPPhonePing = StartAndScanARange()
                           objForm.ExitToolStripMenuItem.PerformClick()
 
                           Assert.True(objForm.IsDisposed)
                           Assert.Equal(asHistory, File.ReadAllLines(HistoryFile))
                       End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Starts with asHistory in the history file, and records the range 127.0.0.1 to 127.0.0.1 by a
+    ''' scan whose save dialog is closed.
+    ''' </summary>
+    Private Function StartAndScanARange() As IPPhonePing.frmIPPhonePing
+        WriteHistory(asHistory)
+        Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
+        objForm.Show()
+        SetRange(objForm, "127.0.0.1", "127.0.0.1")
+        WhenDialogOpens(Sub(f) f.Close())
+        objForm.btnGetXML.PerformClick()
+        Return objForm
+    End Function
 End Class
