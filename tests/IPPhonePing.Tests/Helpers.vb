@@ -15,7 +15,7 @@ Friend Module Helpers
     Friend Const HistoryFile As String = "C:\Program Files\SerialGrabber\SearchListing.txt"
 
     Private ReadOnly objInvoker As Control = StartWindowThread()
-    Private objDialogTimer As New System.Windows.Forms.Timer
+    Private objDialogTimer As System.Windows.Forms.Timer
 
     Private Function StartWindowThread() As Control
         Dim objControl As Control = Nothing
@@ -44,7 +44,7 @@ Friend Module Helpers
                                               Catch ex As Exception
                                                   exFailure = ex
                                               Finally
-                                                  objDialogTimer.Dispose()
+                                                  objDialogTimer?.Dispose()
                                                   For Each objForm As Form In Application.OpenForms.Cast(Of Form).ToList()
                                                       objForm.Dispose()
                                                   Next
@@ -79,7 +79,7 @@ Friend Module Helpers
     Friend Function WhenDialogOpens(ByVal answer As Action(Of Form)) As List(Of String)
         Dim asOpened As New List(Of String)
         Dim objTimer As New System.Windows.Forms.Timer With {.Interval = 100}
-        objDialogTimer.Dispose()
+        objDialogTimer?.Dispose()
         objDialogTimer = objTimer
         AddHandler objTimer.Tick, Sub()
                                       Dim objDialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
