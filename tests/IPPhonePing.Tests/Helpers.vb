@@ -19,18 +19,26 @@ Friend Module Helpers
 
     Private Function StartWindowThread() As Control
         Dim objControl As Control = Nothing
+        Dim exFailure As Exception = Nothing
         Dim objReady As New ManualResetEvent(False)
         Dim objThread As New Thread(Sub()
-                                        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
-                                        objControl = New Control
-                                        objControl.CreateControl()
-                                        objReady.Set()
+                                        Try
+                                            SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
+                                            objControl = New Control
+                                            objControl.CreateControl()
+                                        Catch ex As Exception
+                                            exFailure = ex
+                                            Exit Sub
+                                        Finally
+                                            objReady.Set()
+                                        End Try
                                         Application.Run()
                                     End Sub)
         objThread.IsBackground = True
         objThread.SetApartmentState(ApartmentState.STA)
         objThread.Start()
-        objReady.WaitOne()
+        If Not objReady.WaitOne(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("The window thread did not start")
+        If exFailure IsNot Nothing Then Throw New Exception(exFailure.GetBaseException().Message, exFailure)
         Return objControl
     End Function
 
