@@ -38,6 +38,8 @@ Public Class frmIPPhonePing
     ''' </summary>
     Private Sub btnGetXML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetXML.Click
         Try
+            ' Start Scanning stays disabled until this scan ends, so no second scan starts inside it.
+            btnGetXML.Enabled = False
             lstFixedAssets.Items.Clear()
             asReturn.Clear()
             bStop = False
@@ -52,7 +54,9 @@ Public Class frmIPPhonePing
             getInfo()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            btnGetXML.Enabled = True
         End Try
     End Sub
 
@@ -65,8 +69,8 @@ Public Class frmIPPhonePing
         dteEnd = DateAdd("s", intSecs, Now())
 
         Do While Now < dteEnd
-            ' Clicks are handled during the wait, so Cancel Scan can set bStop, and Start Scanning
-            ' can run again nested inside the current scan.
+            ' Clicks are handled during the wait, so Cancel Scan can set bStop. Start Scanning is
+            ' disabled until the scan ends.
             System.Windows.Forms.Application.DoEvents()
         Loop
     End Sub
@@ -90,58 +94,58 @@ Public Class frmIPPhonePing
         Dim s7th As String = txt7th.Text
         Dim s8th As String = txt8th.Text
 
-        ' Only non-numeric text is rejected; a numeric value such as 300 passes and is converted
-        ' to Integer. Every box is checked, so all the bad boxes turn red at once.
-        If IsNumeric(s1st) Then
+        ' Text that is not a number from 0 to 255 is rejected. Every box is checked, so all the
+        ' bad boxes turn red at once.
+        If IsNumeric(s1st) AndAlso s1st >= 0 AndAlso s1st <= 255 Then
             i1st = s1st
         Else
             txt1st.BackColor = Color.Red
             bValidRange = False
         End If
 
-        If IsNumeric(s2nd) Then
+        If IsNumeric(s2nd) AndAlso s2nd >= 0 AndAlso s2nd <= 255 Then
             i2nd = s2nd
         Else
             txt2nd.BackColor = Color.Red
             bValidRange = False
         End If
 
-        If IsNumeric(s3rd) Then
+        If IsNumeric(s3rd) AndAlso s3rd >= 0 AndAlso s3rd <= 255 Then
             i3rd = s3rd
         Else
             txt3rd.BackColor = Color.Red
             bValidRange = False
         End If
 
-        If IsNumeric(s4th) Then
+        If IsNumeric(s4th) AndAlso s4th >= 0 AndAlso s4th <= 255 Then
             i4th = s4th
         Else
             txt4th.BackColor = Color.Red
             bValidRange = False
         End If
 
-        If IsNumeric(s5th) Then
+        If IsNumeric(s5th) AndAlso s5th >= 0 AndAlso s5th <= 255 Then
             i5th = s5th
         Else
             txt5th.BackColor = Color.Red
             bValidRange = False
         End If
 
-        If IsNumeric(s6th) Then
+        If IsNumeric(s6th) AndAlso s6th >= 0 AndAlso s6th <= 255 Then
             i6th = s6th
         Else
             txt6th.BackColor = Color.Red
             bValidRange = False
         End If
 
-        If IsNumeric(s7th) Then
+        If IsNumeric(s7th) AndAlso s7th >= 0 AndAlso s7th <= 255 Then
             i7th = s7th
         Else
             txt7th.BackColor = Color.Red
             bValidRange = False
         End If
 
-        If IsNumeric(s8th) Then
+        If IsNumeric(s8th) AndAlso s8th >= 0 AndAlso s8th <= 255 Then
             i8th = s8th
         Else
             txt8th.BackColor = Color.Red
@@ -187,13 +191,14 @@ Public Class frmIPPhonePing
         Dim sCSV As String
         Dim sTitle As String
         Dim sReturn() As String = New String(3) {}
+        Dim sHeader() As String = New String(3) {}
 
         'Reinitialise our string then populate
         iInclusiveCount = 0
         g_iCounter = 0
 
         For i = 0 To asReturn.Count - 1
-            If bStopNow Then Exit For
+            If bStop Then Exit For
 
             ' Both pages are read over plain HTTP on the default port, using the paths below.
             sURL = "http://" & asReturn(i) & "/DeviceInformationX"
@@ -208,6 +213,8 @@ Public Class frmIPPhonePing
             'sReturn(1) = CSV row
             'sReturn(2) = HTML title
             'sReturn(3) = CSV title
+            ' An address without a good record returns no titles, so the last titles returned are kept.
+            If sReturn(2) <> "" Then sHeader = sReturn
 
             sText = sText & sReturn(0) & vbNewLine
             sCSV = sCSV & sReturn(1) & vbNewLine
@@ -227,7 +234,7 @@ Public Class frmIPPhonePing
         sPageText = g_sHTMLHeader("Cisco IP Phone Serial Grabber") & vbCrLf
         sPageText = sPageText & "<TABLE BORDER>" & vbCrLf
         ' Put in header line for table
-        sPageText = sPageText & sReturn(2)
+        sPageText = sPageText & sHeader(2)
         sPageText = sPageText & sText & vbCrLf
         'Add Grand total to HTML page
         sPageText = sPageText & vbCrLf & "<TABLE BORDER>Grand Total: " & iCounter & "</TABLE>" & vbCrLf
@@ -238,7 +245,7 @@ Public Class frmIPPhonePing
 
         'CSV Output Data
         'Put in header line for CSV Table
-        sCSVText = sReturn(3)
+        sCSVText = sHeader(3)
         sCSVText = sCSVText & vbCrLf & sCSV & vbCrLf
 
         sTitle = "SerialGrabber"
@@ -435,7 +442,7 @@ Public Class frmIPPhonePing
                     ' sArray is overwritten for each good record, so only the last one on the page
                     ' is returned, while every record is added to the list box. Error records add
                     ' nothing to sArray.
-                    sArray(0) = "<TR>" & structGrabberHTMLTitle & "</td>"
+                    sArray(0) = "<TR>" & structGrabberHTMLTitle & "</TR>"
                     sArray(1) = sDetailCSV
                     sArray(2) = structGrabberHTML
                     sArray(3) = structGrabberCSV
@@ -610,7 +617,8 @@ Public Class frmIPPhonePing
     ''' </summary>
     Private Function SplitStringIntoWords(ByVal sPreviousSearches As String) As Integer
         Dim i As Integer
-        Dim strTemp As String = sPreviousSearches
+        ' A range not yet in the history is Nothing and is split as "".
+        Dim strTemp As String = If(sPreviousSearches, "")
         ' characters to use for splitting include the period .
         Dim chrSplitChars(0) As Char
         chrSplitChars(0) = CChar(".")

@@ -125,7 +125,8 @@ NextKeyPath:
         v = GetMyKeys()
         l = v.length
         ' Stops at l - 2 to skip the empty last slot. If no EDID is found, l is 1, the loop does
-        ' not run, and sMonitorModel takes whatever sString already holds.
+        ' not run, and sMonitorModel is "".
+        sString = ""
         For k = 0 To l - 2
             v2 = v(k)
             ' Fixed byte ranges of each EDID block. Zero bytes are dropped.
@@ -141,11 +142,11 @@ NextKeyPath:
                     sMonitorGrab = sMonitorGrab & Chr(iReturn)
                 End If
             Next
-            ' sString is rebuilt from the accumulated strings. For monitors A/B and C/D it ends as
-            ' "A<tab>C B<tab>D<tab>".
-            sString = sMonitorInfo & " " & sMonitorGrab & vbTab
-            sMonitorInfo = sMonitorInfo & vbTab
-            sMonitorGrab = sMonitorGrab & vbTab
+            ' Each monitor's pair is added to sString. For monitors A/B and C/D it ends as
+            ' "A B<tab>C D<tab>".
+            sString = sString & sMonitorInfo & " " & sMonitorGrab & vbTab
+            sMonitorInfo = ""
+            sMonitorGrab = ""
         Next
         uStruct.sComputerName = sValue
         uStruct.sMonitorModel = sString

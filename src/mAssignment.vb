@@ -28,7 +28,8 @@ Module mAssignment
 
     ''' <summary>
     ''' Splits lowercased phone XML into one structXMLFile per sStartTag found. Each record's seven
-    ''' fields are looked up in sTags order, each searched forward from llNextTag. Any exception,
+    ''' fields are looked up in sTags order, each searched from llNextTag up to the record's sEndTag,
+    ''' so a tag that the record lacks is not taken from a later record. Any exception,
     ''' such as a missing tag making Substring fail, ends parsing silently and the records gathered
     ''' so far are returned.
     ''' </summary>
@@ -69,7 +70,7 @@ Module mAssignment
                     ' the same entry.
                     lsTag = "<" & sTags(lh)
                     lsEndTag = "</" & sTags(lh)
-                    llStart = sXMLText.IndexOf(lsTag, llNextTag)
+                    llStart = sXMLText.IndexOf(lsTag, llNextTag, sXMLText.IndexOf(sEndTag, llNextTag) - llNextTag)
                     ' The closing tag is searched from the opening tag, so it must come after it.
                     llEnd = sXMLText.IndexOf(lsEndTag, llStart)
 
@@ -148,7 +149,7 @@ Module mAssignment
         alSearchTimers = New ArrayList
 
 
-        ' The same tag order applies here: each tag is searched forward from the record start.
+        ' The same tag order applies here: each tag is searched from the record start up to its end.
         sTags = New String() {"deviceid>", "ipaddress>", "port>", "portspeed>"}
 
         Try
@@ -161,7 +162,7 @@ Module mAssignment
 
                     lsTag = "<" & sTags(lh)
                     lsEndTag = "</" & sTags(lh)
-                    llStart = sXMLText.IndexOf(lsTag, llNextTag)
+                    llStart = sXMLText.IndexOf(lsTag, llNextTag, sXMLText.IndexOf(sEndTag, llNextTag) - llNextTag)
                     llEnd = sXMLText.IndexOf(lsEndTag, llStart)
 
                     llTextLength = llEnd - llStart - lsTag.Length
@@ -254,7 +255,7 @@ Module mAssignment
     ''' <summary>
     ''' Overwrites FullPath. Returns True only if both the write and the close succeeded.
     ''' </summary>
-    Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ByVal ErrInfo As String = "") As Boolean
+    Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ByRef ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
         Dim objReader As StreamWriter
 
@@ -273,7 +274,7 @@ Module mAssignment
     ''' <summary>
     ''' Returns six entries, index 0 to 5. Lines are read in groups of six, so with more than six
     ''' lines a later group overwrites earlier slots. Slots past the end of the file stay Nothing,
-    ''' and every slot is Nothing when the file or folder is only being created.
+    ''' and every slot is Nothing when the file or folder is only being created or cannot be.
     ''' </summary>
     Function ReadFile()
         Dim fOpenFile As System.IO.StreamReader
@@ -281,34 +282,39 @@ Module mAssignment
         Dim sPreviousSearches(5) As String
         Dim i As Integer
 
-        ' check to see if the directory exists.
-        If System.IO.Directory.Exists("C:\Program Files\SerialGrabber\") = True Then
-            ' if the directory exists, check to see if a textfile with the list of previous searches exists
-            If System.IO.File.Exists("C:\Program Files\SerialGrabber\SearchListing.txt") = True Then
-                'if the file does exist then load sPreviousSearches with its contents
-                ' load file
-                fOpenFile = System.IO.File.OpenText("C:\Program Files\SerialGrabber\SearchListing.txt")
-                ' read file      
-                While fOpenFile.Peek <> -1
-                    ' ReadLine gives Nothing once the file has run out mid-group.
-                    For i = 0 To 5
-                        sPreviousSearches(i) = fOpenFile.ReadLine
-                    Next
-                End While
+        ' A folder that cannot be created, read or written, such as one under Program Files for a
+        ' user who is not an administrator, leaves the history empty.
+        Try
+            ' check to see if the directory exists.
+            If System.IO.Directory.Exists("C:\Program Files\SerialGrabber\") = True Then
+                ' if the directory exists, check to see if a textfile with the list of previous searches exists
+                If System.IO.File.Exists("C:\Program Files\SerialGrabber\SearchListing.txt") = True Then
+                    'if the file does exist then load sPreviousSearches with its contents
+                    ' load file
+                    fOpenFile = System.IO.File.OpenText("C:\Program Files\SerialGrabber\SearchListing.txt")
+                    ' read file      
+                    While fOpenFile.Peek <> -1
+                        ' ReadLine gives Nothing once the file has run out mid-group.
+                        For i = 0 To 5
+                            sPreviousSearches(i) = fOpenFile.ReadLine
+                        Next
+                    End While
 
-                fOpenFile.Close()
+                    fOpenFile.Close()
+                Else
+                    ' if the file does not exist, create the file
+                    fCreateFile = File.CreateText("C:\Program Files\SerialGrabber\SearchListing.txt")
+                    fCreateFile.Close()
+                End If
+
             Else
-                ' if the file does not exist, create the file
+                ' if the directory does not exists, create the directory and the file
+                System.IO.Directory.CreateDirectory("C:\Program Files\SerialGrabber\")
                 fCreateFile = File.CreateText("C:\Program Files\SerialGrabber\SearchListing.txt")
                 fCreateFile.Close()
             End If
-
-        Else
-            ' if the directory does not exists, create the directory and the file
-            System.IO.Directory.CreateDirectory("C:\Program Files\SerialGrabber\")
-            fCreateFile = File.CreateText("C:\Program Files\SerialGrabber\SearchListing.txt")
-            fCreateFile.Close()
-        End If
+        Catch ex As Exception
+        End Try
         Return sPreviousSearches
     End Function
 
@@ -320,14 +326,18 @@ Module mAssignment
         Dim fCreateFile As System.IO.StreamWriter
         Dim i As Integer
 
-        fCreateFile = File.CreateText("C:\Program Files\SerialGrabber\SearchListing.txt")
-        fCreateFile.WriteLine(sPreviousSearches(0))
-        fCreateFile.WriteLine(sPreviousSearches(1))
-        fCreateFile.WriteLine(sPreviousSearches(2))
-        fCreateFile.WriteLine(sPreviousSearches(3))
-        fCreateFile.WriteLine(sPreviousSearches(4))
-        fCreateFile.WriteLine(sPreviousSearches(5))
-        fCreateFile.Close()
+        ' Where the file cannot be written, the history is not kept.
+        Try
+            fCreateFile = File.CreateText("C:\Program Files\SerialGrabber\SearchListing.txt")
+            fCreateFile.WriteLine(sPreviousSearches(0))
+            fCreateFile.WriteLine(sPreviousSearches(1))
+            fCreateFile.WriteLine(sPreviousSearches(2))
+            fCreateFile.WriteLine(sPreviousSearches(3))
+            fCreateFile.WriteLine(sPreviousSearches(4))
+            fCreateFile.WriteLine(sPreviousSearches(5))
+            fCreateFile.Close()
+        Catch ex As Exception
+        End Try
     End Function
 
 

@@ -20,12 +20,28 @@ Public Class HistoryTests
     End Sub
 
     <Fact>
-    Public Sub Start_WithoutHistoryCreatesTheFileAndShowsEmptyRanges()
+    Public Sub Start_WithoutHistoryCreatesTheFileAndShowsEmptyRangesThatRad1Fills()
         RunOnUiThread(Sub()
                           MainWindow().Show()
+                          MainWindow().rad1.Checked = True
 
                           Assert.Equal("  -->  ", MainWindow().lbl1.Text)
+                          Assert.Equal("", MainWindow().txt1st.Text & MainWindow().txt8th.Text)
                           Assert.Equal("", File.ReadAllText(HistoryFile))
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub History_ThatCannotBeWrittenLeavesTheStartAndTheExitButtonWorking()
+        RunOnUiThread(Sub()
+                          ' A folder in the file's place: its creation and writing are denied.
+                          Directory.CreateDirectory(HistoryFile)
+                          Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
+                          objForm.Show()
+                          Assert.Equal("  -->  ", objForm.lbl1.Text)
+
+                          objForm.btnExit.PerformClick()
+                          Assert.True(objForm.IsDisposed)
                       End Sub)
     End Sub
 

@@ -48,10 +48,14 @@ Public Class ScanTests
     Public Sub PageParsing_ReadsEachRecordAndStopsAtOneWithoutATag()
         Dim sRecord As String = "<deviceinformation><macaddress>m{0}</macaddress><hostname>h</hostname><phonedn>d{0}</phonedn><apploadid>a</apploadid>" &
                                 "<bootloadid>b</bootloadid><serialnumber>s{0}</serialnumber><modelnumber>n</modelnumber></deviceinformation>"
-        Dim alRecords As ArrayList = IPPhonePing.mAssignment.g_sStripXML(String.Format(sRecord, 1) & String.Format(sRecord, 2) & "<deviceinformation><macaddress>m3</macaddress></deviceinformation>",
+        Dim alRecords As ArrayList = IPPhonePing.mAssignment.g_sStripXML(String.Format(sRecord, 1) & String.Format(sRecord, 2) & "<deviceinformation><macaddress>m3</macaddress></deviceinformation>" & String.Format(sRecord, 4),
                                                                          "<deviceinformation>", "</deviceinformation>")
+        Dim alPorts As ArrayList = IPPhonePing.mAssignment.g_sStripPortXML("<portinformation><deviceid>a</deviceid><ipaddress>i</ipaddress><port>p</port></portinformation>" &
+                                                                           "<portinformation><deviceid>b</deviceid><ipaddress>j</ipaddress><port>q</port><portspeed>s</portspeed></portinformation>",
+                                                                           "<portinformation>", "</portinformation>")
 
         Assert.Equal({"d1/s1", "d2/s2"}, alRecords.Cast(Of IPPhonePing.mAssignment.structXMLFile).Select(Function(r) r.sPhoneDN & "/" & r.sSerialNumber))
+        Assert.Empty(alPorts)
     End Sub
 
     <Fact>
@@ -74,7 +78,7 @@ Public Class ScanTests
     End Sub
 
     <Fact>
-    Public Sub CancelScan_StopsTheWalkWithoutTheSaveDialog()
+    Public Sub CancelScan_StopsTheWalkOrTheReadsWithoutTheSaveDialog()
         RunOnUiThread(Sub()
                           Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
                           objForm.Show()
@@ -86,7 +90,54 @@ Public Class ScanTests
 
                           Assert.Equal("Scan Cancelled", objForm.txtLog.Text)
                           Assert.DoesNotContain("127.0.0.3", objForm.asReturn.Cast(Of String))
+
+                          Using objTimer As New System.Windows.Forms.Timer With {.Interval = 1}
+                              ' Clicks Cancel Scan once the first phone is listed, at the message pump after its read.
+                              AddHandler objTimer.Tick, Sub() If objForm.lstFixedAssets.Items.Count > 0 Then objForm.btnStop.PerformClick()
+                              objTimer.Start()
+                              objForm.btnGetXML.PerformClick()
+                          End Using
+
+                          Assert.Equal(2, objForm.lstFixedAssets.Items.Count)
                           Assert.Empty(asDialogs)
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StartScanning_DuringAScanStartsNoSecondOne()
+        RunOnUiThread(Sub()
+                          Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
+                          Dim asDialogs As New List(Of String)
+                          Dim answer As Action(Of Form) = Nothing
+                          answer = Sub(f)
+                                       asDialogs.Add(f.Text)
+                                       f.Close()
+                                       WhenDialogOpens(answer)
+                                   End Sub
+                          objForm.Show()
+                          SetRange(objForm, "127.0.0.1", "127.0.0.3")
+                          WhenDialogOpens(answer)
+                          objForm.BeginInvoke(New Action(AddressOf objForm.btnGetXML.PerformClick))
+                          objForm.btnGetXML.PerformClick()
+                          Application.DoEvents()
+
+                          Assert.Equal(4, objForm.lstFixedAssets.Items.Count)
+                          Assert.Equal({"Save As"}, asDialogs)
+                          Assert.True(objForm.btnGetXML.Enabled)
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Save_KeepsTheHeadingWhenTheLastAddressIsNoPhone()
+        RunOnUiThread(Sub()
+                          Dim objForm As IPPhonePing.frmIPPhonePing = MainWindow()
+                          objForm.Show()
+                          objForm.asReturn.AddRange({"127.0.0.2", "127.0.0.4"})
+                          WhenDialogOpens(Sub(f) f.Close())
+                          objForm.getInfo()
+
+                          Assert.Contains("<TABLE BORDER>" & vbCrLf & "<td><B>IP Address</B></td>", objForm.sPageText)
+                          Assert.StartsWith("IP Address,Phone DN,Serial No,MAC Address,Model No," & vbCrLf & "127.0.0.2,", objForm.sCSVText)
                       End Sub)
     End Sub
 
