@@ -180,8 +180,6 @@ Public Class frmIPPhonePing
 
     Public Sub getInfo()
 
-        Dim bStopNow As Boolean = False
-
         Dim i As Integer
         Dim iCounter As Integer
         Dim sText As String

@@ -51,6 +51,7 @@ Module mAssignment
 
         Dim lsStartTag As String
         Dim lsEndTag As String
+        Dim llRecordEnd As Integer
         '---------------------
         alSearchTimers = New ArrayList
 
@@ -64,13 +65,14 @@ Module mAssignment
 
                 'll = lo: lh = hi --> Count
                 lh = 0
+                llRecordEnd = sXMLText.IndexOf(sEndTag, llNextTag)
                 For Each lsTag In sTags
 
                     ' lh follows the For Each position, so lsTag is rebuilt as the opening tag for
                     ' the same entry.
                     lsTag = "<" & sTags(lh)
                     lsEndTag = "</" & sTags(lh)
-                    llStart = sXMLText.IndexOf(lsTag, llNextTag, sXMLText.IndexOf(sEndTag, llNextTag) - llNextTag)
+                    llStart = sXMLText.IndexOf(lsTag, llNextTag, llRecordEnd - llNextTag)
                     ' The closing tag is searched from the opening tag, so it must come after it.
                     llEnd = sXMLText.IndexOf(lsEndTag, llStart)
 
@@ -145,6 +147,7 @@ Module mAssignment
 
         Dim lsStartTag As String
         Dim lsEndTag As String
+        Dim llRecordEnd As Integer
         '---------------------
         alSearchTimers = New ArrayList
 
@@ -158,11 +161,12 @@ Module mAssignment
 
                 'll = lo: lh = hi --> Count
                 lh = 0
+                llRecordEnd = sXMLText.IndexOf(sEndTag, llNextTag)
                 For Each lsTag In sTags
 
                     lsTag = "<" & sTags(lh)
                     lsEndTag = "</" & sTags(lh)
-                    llStart = sXMLText.IndexOf(lsTag, llNextTag, sXMLText.IndexOf(sEndTag, llNextTag) - llNextTag)
+                    llStart = sXMLText.IndexOf(lsTag, llNextTag, llRecordEnd - llNextTag)
                     llEnd = sXMLText.IndexOf(lsEndTag, llStart)
 
                     llTextLength = llEnd - llStart - lsTag.Length
