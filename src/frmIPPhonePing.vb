@@ -284,7 +284,7 @@ Public Class frmIPPhonePing
         Dim iRecords As Integer
         Dim iUnitCount As Integer
         Dim sArray As String()
-        Dim sCommandTitle As String
+        Dim sTitle As String
         Dim sDetail As String
         Dim sDetailCSV As String
 
@@ -293,9 +293,9 @@ Public Class frmIPPhonePing
         Dim sSwitchIP As String = ""
         Dim sSwitchSpeed As String = ""
 
-        Dim structGrabberHTML As String
-        Dim structGrabberHTMLTitle As String
-        Dim structGrabberCSV As String
+        Dim sHTMLTitle As String
+        Dim sDetailHTML As String
+        Dim sCSVTitle As String
 
         'Reinitialise our string 
         iUnitCount = 0
@@ -340,99 +340,96 @@ Public Class frmIPPhonePing
                     Dim sIPText As String = "Record " & g_iCounter & ":"
 
                     If chkIPAddress.Checked = True Then
-                        sCommandTitle = "IP Address".PadRight(15)
+                        sTitle = "IP Address".PadRight(15)
                         ' The padded widths line up under the heading only because the list box
                         ' uses the fixed-width Courier New font. 15 characters fits the longest
                         ' dotted address, 255.255.255.255. PadRight never truncates, so a longer
                         ' value pushes the later columns right.
                         sDetail = sCurrentIPAddress.PadRight(15)
-                        ' structGrabberHTML collects the bold heading cells and
-                        ' structGrabberHTMLTitle collects the escaped value cells; sArray(2) and
-                        ' sArray(0) take them in that way.
-                        structGrabberHTML = "<td><B>IP Address</B></td>"
-                        structGrabberHTMLTitle = "<td>" & HtmlText(sCurrentIPAddress) & "</td>"
-                        structGrabberCSV = "IP Address,"
+                        sHTMLTitle = "<td><B>IP Address</B></td>"
+                        sDetailHTML = "<td>" & HtmlText(sCurrentIPAddress) & "</td>"
+                        sCSVTitle = "IP Address,"
                         ' CSV fields are written unquoted and each is followed by a comma, so the
                         ' header and every row end with a trailing comma.
                         sDetailCSV = sCurrentIPAddress & ","
                     End If
 
                     If chkPhoneDN.Checked = True Then
-                        sCommandTitle = System.String.Concat(sCommandTitle, "Phone DN".PadRight(13))
+                        sTitle = System.String.Concat(sTitle, "Phone DN".PadRight(13))
                         sDetail = System.String.Concat(sDetail, sPhoneDN.PadRight(13))
-                        structGrabberHTML = System.String.Concat(structGrabberHTML, "<td><B>Phone DN</B></td>")
-                        structGrabberHTMLTitle = structGrabberHTMLTitle & "<td>" & HtmlText(sPhoneDN) & "</td>"
-                        structGrabberCSV = System.String.Concat(structGrabberCSV, "Phone DN,")
+                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Phone DN</B></td>")
+                        sDetailHTML = sDetailHTML & "<td>" & HtmlText(sPhoneDN) & "</td>"
+                        sCSVTitle = System.String.Concat(sCSVTitle, "Phone DN,")
                         sDetailCSV = sDetailCSV & sPhoneDN & ","
                     End If
 
                     If chkSerialNo.Checked = True Then
-                        sCommandTitle = System.String.Concat(sCommandTitle, "Serial No.".PadRight(13))
+                        sTitle = System.String.Concat(sTitle, "Serial No.".PadRight(13))
                         sDetail = System.String.Concat(sDetail, sSerialNumber.PadRight(13))
-                        structGrabberHTML = System.String.Concat(structGrabberHTML, "<td><B>Serial No</B></td>")
-                        structGrabberHTMLTitle = structGrabberHTMLTitle & "<td>" & HtmlText(sSerialNumber) & "</td>"
-                        structGrabberCSV = System.String.Concat(structGrabberCSV, "Serial No,")
+                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Serial No</B></td>")
+                        sDetailHTML = sDetailHTML & "<td>" & HtmlText(sSerialNumber) & "</td>"
+                        sCSVTitle = System.String.Concat(sCSVTitle, "Serial No,")
                         sDetailCSV = sDetailCSV & sSerialNumber & ","
                     End If
 
                     If chkMAC.Checked = True Then
-                        sCommandTitle = System.String.Concat(sCommandTitle, "MAC Address".PadRight(14))
+                        sTitle = System.String.Concat(sTitle, "MAC Address".PadRight(14))
                         sDetail = System.String.Concat(sDetail, sMACAddress.PadRight(14))
-                        structGrabberHTML = System.String.Concat(structGrabberHTML, "<td><B>MAC Address</B></td>")
-                        structGrabberHTMLTitle = structGrabberHTMLTitle & "<td>" & HtmlText(sMACAddress) & "</td>"
-                        structGrabberCSV = System.String.Concat(structGrabberCSV, "MAC Address,")
+                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>MAC Address</B></td>")
+                        sDetailHTML = sDetailHTML & "<td>" & HtmlText(sMACAddress) & "</td>"
+                        sCSVTitle = System.String.Concat(sCSVTitle, "MAC Address,")
                         sDetailCSV = sDetailCSV & sMACAddress & ","
                     End If
 
                     If chkModelNo.Checked = True Then
-                        sCommandTitle = System.String.Concat(sCommandTitle, "Model No.".PadRight(10))
+                        sTitle = System.String.Concat(sTitle, "Model No.".PadRight(10))
                         sDetail = System.String.Concat(sDetail, sModelNumber.PadRight(10))
-                        structGrabberHTML = System.String.Concat(structGrabberHTML, "<td><B>Model No</B></td>")
-                        structGrabberHTMLTitle = structGrabberHTMLTitle & "<td>" & HtmlText(sModelNumber) & "</td>"
-                        structGrabberCSV = System.String.Concat(structGrabberCSV, "Model No,")
+                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Model No</B></td>")
+                        sDetailHTML = sDetailHTML & "<td>" & HtmlText(sModelNumber) & "</td>"
+                        sCSVTitle = System.String.Concat(sCSVTitle, "Model No,")
                         sDetailCSV = sDetailCSV & sModelNumber & ","
                     End If
 
                     If chkSwitch.Checked = True Then
-                        sCommandTitle = System.String.Concat(sCommandTitle, "Switch Name".PadRight(12))
+                        sTitle = System.String.Concat(sTitle, "Switch Name".PadRight(12))
                         sDetail = System.String.Concat(sDetail, sSwitchName.PadRight(12))
-                        structGrabberHTML = System.String.Concat(structGrabberHTML, "<td><B>Switch Name</B></td>")
-                        structGrabberHTMLTitle = structGrabberHTMLTitle & "<td>" & HtmlText(sSwitchName) & "</td>"
-                        structGrabberCSV = System.String.Concat(structGrabberCSV, "Switch Name,")
+                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Switch Name</B></td>")
+                        sDetailHTML = sDetailHTML & "<td>" & HtmlText(sSwitchName) & "</td>"
+                        sCSVTitle = System.String.Concat(sCSVTitle, "Switch Name,")
                         sDetailCSV = sDetailCSV & sSwitchName & ","
                     End If
 
                     If chkSwitchIP.Checked = True Then
-                        sCommandTitle = System.String.Concat(sCommandTitle, "Switch IP".PadRight(14))
+                        sTitle = System.String.Concat(sTitle, "Switch IP".PadRight(14))
                         sDetail = System.String.Concat(sDetail, sSwitchIP.PadRight(14))
-                        structGrabberHTML = System.String.Concat(structGrabberHTML, "<td><B>Switch IP</B></td>")
-                        structGrabberHTMLTitle = structGrabberHTMLTitle & "<td>" & HtmlText(sSwitchIP) & "</td>"
-                        structGrabberCSV = System.String.Concat(structGrabberCSV, "Switch IP,")
+                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Switch IP</B></td>")
+                        sDetailHTML = sDetailHTML & "<td>" & HtmlText(sSwitchIP) & "</td>"
+                        sCSVTitle = System.String.Concat(sCSVTitle, "Switch IP,")
                         sDetailCSV = sDetailCSV & sSwitchIP & ","
                     End If
 
                     If chkSwitchPort.Checked = True Then
-                        sCommandTitle = System.String.Concat(sCommandTitle, "Switch Port".PadRight(10))
+                        sTitle = System.String.Concat(sTitle, "Switch Port".PadRight(10))
                         sDetail = System.String.Concat(sDetail, sSwitchPort.PadRight(10))
-                        structGrabberHTML = System.String.Concat(structGrabberHTML, "<td><B>Switch Port</B></td>")
-                        structGrabberHTMLTitle = structGrabberHTMLTitle & "<td>" & HtmlText(sSwitchPort) & "</td>"
-                        structGrabberCSV = System.String.Concat(structGrabberCSV, "Switch Port,")
+                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Switch Port</B></td>")
+                        sDetailHTML = sDetailHTML & "<td>" & HtmlText(sSwitchPort) & "</td>"
+                        sCSVTitle = System.String.Concat(sCSVTitle, "Switch Port,")
                         sDetailCSV = sDetailCSV & sSwitchPort & ","
                     End If
 
                     If chkSwitchSpeed.Checked = True Then
-                        sCommandTitle = System.String.Concat(sCommandTitle, "Switch Port Speed".PadRight(18))
+                        sTitle = System.String.Concat(sTitle, "Switch Port Speed".PadRight(18))
                         sDetail = System.String.Concat(sDetail, sSwitchSpeed.PadRight(18))
-                        structGrabberHTML = System.String.Concat(structGrabberHTML, "<td><B>Switch Port Speed</B></td>")
-                        structGrabberHTMLTitle = structGrabberHTMLTitle & "<td>" & HtmlText(sSwitchSpeed) & "</td>"
-                        structGrabberCSV = System.String.Concat(structGrabberCSV, "Switch Port Speed,")
+                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Switch Port Speed</B></td>")
+                        sDetailHTML = sDetailHTML & "<td>" & HtmlText(sSwitchSpeed) & "</td>"
+                        sCSVTitle = System.String.Concat(sCSVTitle, "Switch Port Speed,")
                         sDetailCSV = sDetailCSV & sSwitchSpeed & ","
                     End If
 
                     ' getInfo resets g_iCounter to 0 before the first address, so the heading line
                     ' goes into the list box once per scan, above the first good record.
                     If g_iCounter = 0 Then
-                        lstFixedAssets.Items.Add(sCommandTitle)
+                        lstFixedAssets.Items.Add(sTitle)
                         g_iCounter = g_iCounter + 1
                     End If
 
@@ -440,10 +437,10 @@ Public Class frmIPPhonePing
                     ' sArray is overwritten for each good record, so only the last one on the page
                     ' is returned, while every record is added to the list box. Error records add
                     ' nothing to sArray.
-                    sArray(0) = "<TR>" & structGrabberHTMLTitle & "</TR>"
+                    sArray(0) = "<TR>" & sDetailHTML & "</TR>"
                     sArray(1) = sDetailCSV
-                    sArray(2) = structGrabberHTML
-                    sArray(3) = structGrabberCSV
+                    sArray(2) = sHTMLTitle
+                    sArray(3) = sCSVTitle
 
                     g_iCounter = g_iCounter + 1
                 End If

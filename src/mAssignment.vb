@@ -45,7 +45,7 @@ Module mAssignment
 
         Dim uStruct As structXMLFile
         Dim lsTag As String
-        Dim alSearchTimers As ArrayList
+        Dim alRecords As ArrayList
         Dim llArrayElement As Integer  ' for each box found one Array element is added
         Dim tbSearchRow As DataRow
 
@@ -53,7 +53,7 @@ Module mAssignment
         Dim lsEndTag As String
         Dim llRecordEnd As Integer
         '---------------------
-        alSearchTimers = New ArrayList
+        alRecords = New ArrayList
 
         ' Tags are lowercase because g_sGetXMLFile lowercases the page, so these only match text
         ' that went through it.
@@ -61,7 +61,7 @@ Module mAssignment
 
         Try
             Do While sXMLText.IndexOf(sStartTag, llNextTag) <> -1  'look for the next occurens of the tag.
-                ' when search text was found insert data into alSearchTimers
+                ' when search text was found insert data into alRecords
 
                 'll = lo: lh = hi --> Count
                 lh = 0
@@ -110,7 +110,7 @@ Module mAssignment
 
                 ' uStruct is a structure, so the list gets a boxed copy and reusing uStruct for
                 ' the next record leaves stored ones unchanged.
-                alSearchTimers.Insert(llArrayElement, uStruct) ' add found criteria to alSearchTimers
+                alRecords.Insert(llArrayElement, uStruct) ' add found criteria to alRecords
                 llArrayElement = llArrayElement + 1
 
                 ' The next record is searched one character past the end tag found here.
@@ -121,7 +121,7 @@ Module mAssignment
 
         End Try
 
-        g_sStripXML = alSearchTimers
+        g_sStripXML = alRecords
 
     End Function
 
@@ -141,7 +141,7 @@ Module mAssignment
 
         Dim uStruct As structXMLPorts
         Dim lsTag As String
-        Dim alSearchTimers As ArrayList
+        Dim alRecords As ArrayList
         Dim llArrayElement As Integer  ' for each box found one Array element is added
         Dim tbSearchRow As DataRow
 
@@ -149,7 +149,7 @@ Module mAssignment
         Dim lsEndTag As String
         Dim llRecordEnd As Integer
         '---------------------
-        alSearchTimers = New ArrayList
+        alRecords = New ArrayList
 
 
         ' The same tag order applies here: each tag is searched from the record start up to its end.
@@ -157,7 +157,7 @@ Module mAssignment
 
         Try
             Do While sXMLText.IndexOf(sStartTag, llNextTag) <> -1  'look for the next occurens of the tag.
-                ' when search text was found insert data into alSearchTimers
+                ' when search text was found insert data into alRecords
 
                 'll = lo: lh = hi --> Count
                 lh = 0
@@ -193,7 +193,7 @@ Module mAssignment
 
                 Next 'next tag
 
-                alSearchTimers.Insert(llArrayElement, uStruct) ' add found criteria to alSearchTimers
+                alRecords.Insert(llArrayElement, uStruct) ' add found criteria to alRecords
                 llArrayElement = llArrayElement + 1
 
                 llNextTag = sXMLText.IndexOf(sEndTag, llNextTag + 1)
@@ -203,7 +203,7 @@ Module mAssignment
 
         End Try
 
-        g_sStripPortXML = alSearchTimers
+        g_sStripPortXML = alRecords
 
     End Function
 
