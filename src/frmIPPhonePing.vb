@@ -355,74 +355,74 @@ Public Class frmIPPhonePing
                     End If
 
                     If chkPhoneDN.Checked = True Then
-                        sTitle = System.String.Concat(sTitle, "Phone DN".PadRight(13))
-                        sDetail = System.String.Concat(sDetail, sPhoneDN.PadRight(13))
-                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Phone DN</B></td>")
+                        sTitle = sTitle & "Phone DN".PadRight(13)
+                        sDetail = sDetail & sPhoneDN.PadRight(13)
+                        sHTMLTitle = sHTMLTitle & "<td><B>Phone DN</B></td>"
                         sDetailHTML = sDetailHTML & "<td>" & HtmlText(sPhoneDN) & "</td>"
-                        sCSVTitle = System.String.Concat(sCSVTitle, "Phone DN,")
+                        sCSVTitle = sCSVTitle & "Phone DN,"
                         sDetailCSV = sDetailCSV & sPhoneDN & ","
                     End If
 
                     If chkSerialNo.Checked = True Then
-                        sTitle = System.String.Concat(sTitle, "Serial No.".PadRight(13))
-                        sDetail = System.String.Concat(sDetail, sSerialNumber.PadRight(13))
-                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Serial No</B></td>")
+                        sTitle = sTitle & "Serial No.".PadRight(13)
+                        sDetail = sDetail & sSerialNumber.PadRight(13)
+                        sHTMLTitle = sHTMLTitle & "<td><B>Serial No</B></td>"
                         sDetailHTML = sDetailHTML & "<td>" & HtmlText(sSerialNumber) & "</td>"
-                        sCSVTitle = System.String.Concat(sCSVTitle, "Serial No,")
+                        sCSVTitle = sCSVTitle & "Serial No,"
                         sDetailCSV = sDetailCSV & sSerialNumber & ","
                     End If
 
                     If chkMAC.Checked = True Then
-                        sTitle = System.String.Concat(sTitle, "MAC Address".PadRight(14))
-                        sDetail = System.String.Concat(sDetail, sMACAddress.PadRight(14))
-                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>MAC Address</B></td>")
+                        sTitle = sTitle & "MAC Address".PadRight(14)
+                        sDetail = sDetail & sMACAddress.PadRight(14)
+                        sHTMLTitle = sHTMLTitle & "<td><B>MAC Address</B></td>"
                         sDetailHTML = sDetailHTML & "<td>" & HtmlText(sMACAddress) & "</td>"
-                        sCSVTitle = System.String.Concat(sCSVTitle, "MAC Address,")
+                        sCSVTitle = sCSVTitle & "MAC Address,"
                         sDetailCSV = sDetailCSV & sMACAddress & ","
                     End If
 
                     If chkModelNo.Checked = True Then
-                        sTitle = System.String.Concat(sTitle, "Model No.".PadRight(10))
-                        sDetail = System.String.Concat(sDetail, sModelNumber.PadRight(10))
-                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Model No</B></td>")
+                        sTitle = sTitle & "Model No.".PadRight(10)
+                        sDetail = sDetail & sModelNumber.PadRight(10)
+                        sHTMLTitle = sHTMLTitle & "<td><B>Model No</B></td>"
                         sDetailHTML = sDetailHTML & "<td>" & HtmlText(sModelNumber) & "</td>"
-                        sCSVTitle = System.String.Concat(sCSVTitle, "Model No,")
+                        sCSVTitle = sCSVTitle & "Model No,"
                         sDetailCSV = sDetailCSV & sModelNumber & ","
                     End If
 
                     If chkSwitch.Checked = True Then
-                        sTitle = System.String.Concat(sTitle, "Switch Name".PadRight(12))
-                        sDetail = System.String.Concat(sDetail, sSwitchName.PadRight(12))
-                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Switch Name</B></td>")
+                        sTitle = sTitle & "Switch Name".PadRight(12)
+                        sDetail = sDetail & sSwitchName.PadRight(12)
+                        sHTMLTitle = sHTMLTitle & "<td><B>Switch Name</B></td>"
                         sDetailHTML = sDetailHTML & "<td>" & HtmlText(sSwitchName) & "</td>"
-                        sCSVTitle = System.String.Concat(sCSVTitle, "Switch Name,")
+                        sCSVTitle = sCSVTitle & "Switch Name,"
                         sDetailCSV = sDetailCSV & sSwitchName & ","
                     End If
 
                     If chkSwitchIP.Checked = True Then
-                        sTitle = System.String.Concat(sTitle, "Switch IP".PadRight(14))
-                        sDetail = System.String.Concat(sDetail, sSwitchIP.PadRight(14))
-                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Switch IP</B></td>")
+                        sTitle = sTitle & "Switch IP".PadRight(14)
+                        sDetail = sDetail & sSwitchIP.PadRight(14)
+                        sHTMLTitle = sHTMLTitle & "<td><B>Switch IP</B></td>"
                         sDetailHTML = sDetailHTML & "<td>" & HtmlText(sSwitchIP) & "</td>"
-                        sCSVTitle = System.String.Concat(sCSVTitle, "Switch IP,")
+                        sCSVTitle = sCSVTitle & "Switch IP,"
                         sDetailCSV = sDetailCSV & sSwitchIP & ","
                     End If
 
                     If chkSwitchPort.Checked = True Then
-                        sTitle = System.String.Concat(sTitle, "Switch Port".PadRight(10))
-                        sDetail = System.String.Concat(sDetail, sSwitchPort.PadRight(10))
-                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Switch Port</B></td>")
+                        sTitle = sTitle & "Switch Port".PadRight(10)
+                        sDetail = sDetail & sSwitchPort.PadRight(10)
+                        sHTMLTitle = sHTMLTitle & "<td><B>Switch Port</B></td>"
                         sDetailHTML = sDetailHTML & "<td>" & HtmlText(sSwitchPort) & "</td>"
-                        sCSVTitle = System.String.Concat(sCSVTitle, "Switch Port,")
+                        sCSVTitle = sCSVTitle & "Switch Port,"
                         sDetailCSV = sDetailCSV & sSwitchPort & ","
                     End If
 
                     If chkSwitchSpeed.Checked = True Then
-                        sTitle = System.String.Concat(sTitle, "Switch Port Speed".PadRight(18))
-                        sDetail = System.String.Concat(sDetail, sSwitchSpeed.PadRight(18))
-                        sHTMLTitle = System.String.Concat(sHTMLTitle, "<td><B>Switch Port Speed</B></td>")
+                        sTitle = sTitle & "Switch Port Speed".PadRight(18)
+                        sDetail = sDetail & sSwitchSpeed.PadRight(18)
+                        sHTMLTitle = sHTMLTitle & "<td><B>Switch Port Speed</B></td>"
                         sDetailHTML = sDetailHTML & "<td>" & HtmlText(sSwitchSpeed) & "</td>"
-                        sCSVTitle = System.String.Concat(sCSVTitle, "Switch Port Speed,")
+                        sCSVTitle = sCSVTitle & "Switch Port Speed,"
                         sDetailCSV = sDetailCSV & sSwitchSpeed & ","
                     End If
 
