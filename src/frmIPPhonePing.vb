@@ -6,10 +6,6 @@ Imports System.IO
 ''' lines plus the HTML and CSV text for saving.
 ''' </summary>
 Public Class frmIPPhonePing
-    Private g_iStart3rdIPAddress As Integer
-    Private g_iEnd3rdIPAddress As Integer
-    Private g_iStart4thIPAddress As Integer
-    Private g_iEnd4thIPAddress As Integer
     Private g_iCounter As Integer
     Private sCurrentIPAddress As String
     Public sPreviousSearches As String()
@@ -21,7 +17,6 @@ Public Class frmIPPhonePing
     Dim g_asList_Array As New ArrayList
     Dim g_asPortList_Array As New ArrayList
     Public asReturn As New ArrayList
-    Public aXMLFiles As New ArrayList
     Public g_sXMLText As String
     Public g_sPortXMLText As String
     ''' <summary>
@@ -183,16 +178,13 @@ Public Class frmIPPhonePing
         Dim i As Integer
         Dim iCounter As Integer
         Dim sText As String
-        Dim iInclusiveCount As Integer
         Dim sURL As String
         Dim sPortURL As String
         Dim sCSV As String
-        Dim sTitle As String
         Dim sReturn() As String = New String(3) {}
         Dim sHeader() As String = New String(3) {}
 
         'Reinitialise our string then populate
-        iInclusiveCount = 0
         g_iCounter = 0
 
         For i = 0 To asReturn.Count - 1
@@ -220,7 +212,6 @@ Public Class frmIPPhonePing
             ' iCounter counts every address fetched, including those that returned only an error
             ' message, and becomes the Grand Total.
             iCounter = iCounter + 1
-            iInclusiveCount = iInclusiveCount + 1
 
             Application.DoEvents()
         Next
@@ -246,8 +237,6 @@ Public Class frmIPPhonePing
         sCSVText = sHeader(3)
         sCSVText = sCSVText & vbCrLf & sCSV & vbCrLf
 
-        sTitle = "SerialGrabber"
-
         ' A cancelled scan is not offered for saving here, but the built text can still be saved
         ' from File > Save.
         If bStop Then
@@ -272,17 +261,11 @@ Public Class frmIPPhonePing
 
     Public Function DisplayValues() As String()
         Dim i As Integer
-        Dim sAppLoadID As String
-        Dim sBootLoadID As String
-        Dim sErrorMessage As String
-        Dim sHostName As String
         Dim sMACAddress As String
         Dim sModelNumber As String
         Dim sPhoneDN As String
         Dim sSerialNumber As String
-        Dim iCount As Integer
         Dim iRecords As Integer
-        Dim iUnitCount As Integer
         Dim sArray As String()
         Dim sTitle As String
         Dim sDetail As String
@@ -298,11 +281,8 @@ Public Class frmIPPhonePing
         Dim sCSVTitle As String
 
         'Reinitialise our string 
-        iUnitCount = 0
         ReDim sArray(3)
-        iUnitCount = 0
 
-        iCount = iCount + 1
         g_asList_Array = mAssignment.g_sStripXML(g_sXMLText, g_sStartDeviceTag, g_sEndDeviceTag)
         g_asPortList_Array = mAssignment.g_sStripPortXML(g_sPortXMLText, g_sStartPortTag, g_sEndPortTag)
 
@@ -328,16 +308,10 @@ Public Class frmIPPhonePing
                         sSwitchSpeed = structXMLPorts.sSwitchSpeed
                     End If
 
-                    sAppLoadID = structXMLFile.sAppLoadID
-                    sBootLoadID = structXMLFile.sBootLoadID
-                    sErrorMessage = structXMLFile.sErrorMessage
-                    sHostName = structXMLFile.sHostName
                     sMACAddress = structXMLFile.sMACAddress
                     sModelNumber = structXMLFile.sModelNumber
                     sPhoneDN = structXMLFile.sPhoneDN
                     sSerialNumber = structXMLFile.sSerialNumber
-
-                    Dim sIPText As String = "Record " & g_iCounter & ":"
 
                     If chkIPAddress.Checked = True Then
                         sTitle = "IP Address".PadRight(15)

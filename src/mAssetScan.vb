@@ -27,30 +27,25 @@ Module mAssetScan
     ''' one empty slot. With two monitors its length is 3.
     ''' </summary>
     Private Function GetMyKeys()
-        Dim i, lb, coll, k, l, m, n, p As Integer
-        Dim v As Object
-        Dim keypath, s1, s2, keypath2, x3, x4, MonitorQuery,
-        regQ, monitorRegQ, sMonQ, iDataType As String
+        Dim lb, coll, k, l, m, p As Integer
+        Dim keypath, keypath2, x3, x4, MonitorQuery,
+        regQ, monitorRegQ As String
         Dim keyarray() As Object
 
-        Dim lReturn, v1, v2, v3, v4, v5, v6 As Object
-        Dim iReturn, sFunction As Integer
+        Dim v1, v2, v3, v4, v5, v6 As Object
 
         ReDim keyarray(0)
 
         ' oEnum has to be set by GrabDetails before this runs.
         oEnum.EnumKey(HKLM, sDefaultMon, v1)
         For lb = 0 To v1.Length - 1
-            s1 = v1(lb) & vbCrLf
             x3 = v1(lb)
             oEnum.EnumKey(HKLM, sDefaultMon & "\" & x3, v2)
             For coll = 0 To v2.Length - 1
-                s2 = v1(lb) & vbCrLf
                 x4 = v2(coll)
 
                 oEnum.EnumKey(HKLM, sDefaultMon & "\" & x3 & "\" & x4, v3)
                 For l = 0 To v3.Length - 1
-                    sMonQ = v1(lb) & vbCrLf
                     keypath = v3(l)
                     v4 = Nothing
                     If keypath = "Device Parameters" Then
@@ -108,8 +103,8 @@ NextKeyPath:
         Dim k, l, x As Integer
         Dim sValue As String
         Dim v As Object
-        Dim keyPath, s2, sMonitorInfo, sMonitorGrab As String
-        Dim sReturn, v2 As Object
+        Dim keyPath, sMonitorInfo, sMonitorGrab As String
+        Dim v2 As Object
         Dim iReturn As Integer
         Dim uStruct As structAssetDetails
         oshell = CreateObject("WScript.Shell")

@@ -34,7 +34,6 @@ Module mAssignment
     ''' so far are returned.
     ''' </summary>
     Function g_sStripXML(ByVal sXMLText As String, ByVal sStartTag As String, ByVal sEndTag As String) As ArrayList
-        Dim llTagLength As Integer
         Dim llNextTag As Integer
         Dim llEnd As Integer
         Dim llStart As Integer
@@ -47,9 +46,7 @@ Module mAssignment
         Dim lsTag As String
         Dim alRecords As ArrayList
         Dim llArrayElement As Integer  ' for each box found one Array element is added
-        Dim tbSearchRow As DataRow
 
-        Dim lsStartTag As String
         Dim lsEndTag As String
         Dim llRecordEnd As Integer
         '---------------------
@@ -130,7 +127,6 @@ Module mAssignment
     ''' from each record.
     ''' </summary>
     Function g_sStripPortXML(ByVal sXMLText As String, ByVal sStartTag As String, ByVal sEndTag As String) As ArrayList
-        Dim llTagLength As Integer
         Dim llNextTag As Integer
         Dim llEnd As Integer
         Dim llStart As Integer
@@ -143,9 +139,7 @@ Module mAssignment
         Dim lsTag As String
         Dim alRecords As ArrayList
         Dim llArrayElement As Integer  ' for each box found one Array element is added
-        Dim tbSearchRow As DataRow
 
-        Dim lsStartTag As String
         Dim lsEndTag As String
         Dim llRecordEnd As Integer
         '---------------------
@@ -215,13 +209,11 @@ Module mAssignment
     Function g_sGetXMLFile(sFileLocation As String) As String
 
         Try
-            Dim reader As StreamReader
             Dim strContent As String
             Dim objHTTP As WebClient
             Dim BytesOfContent As Byte()
 
             objHTTP = New WebClient
-            strContent = Nothing
 
             objHTTP.DownloadData(sFileLocation)
             BytesOfContent = objHTTP.DownloadData(sFileLocation)
@@ -328,7 +320,6 @@ Module mAssignment
     ''' </summary>
     Function WriteFile(sPreviousSearches() As String)
         Dim fCreateFile As System.IO.StreamWriter
-        Dim i As Integer
 
         ' Where the file cannot be written, the history is not kept.
         Try
