@@ -215,7 +215,6 @@ Module mAssignment
 
             objHTTP = New WebClient
 
-            objHTTP.DownloadData(sFileLocation)
             BytesOfContent = objHTTP.DownloadData(sFileLocation)
             strContent = (System.Text.Encoding.ASCII.GetString(BytesOfContent))
             strContent = strContent.ToLower
